@@ -1,0 +1,48 @@
+Option Strict On
+Option Explicit On
+
+Namespace My.Resources
+
+    ''' <summary>
+    ''' A strongly-typed resource class, for looking up localized strings, etc.
+    ''' </summary>
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Private resourceCulture As Global.System.Globalization.CultureInfo
+
+        ''' <summary>
+        ''' Returns the cached ResourceManager instance used by this class.
+        ''' </summary>
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    resourceMan = New Global.System.Resources.ResourceManager("Aurora_Control.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Overrides the current thread's CurrentUICulture property for all resource lookups.
+        ''' </summary>
+        Friend Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set(ByVal value As Global.System.Globalization.CultureInfo)
+                resourceCulture = value
+            End Set
+        End Property
+
+        Friend ReadOnly Property schematic() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("schematic", resourceCulture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+    End Module
+
+End Namespace
