@@ -1,0 +1,105 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+' The tests share the card's sample file setting and the serial link, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs frmMain as the program does: shown on a thread of its own whose Windows Forms message loop
+''' delivers clicks, timer ticks and the card's callbacks. A message box that the program opens is
+''' closed at once and its text kept in Dialogs; a test that expects none fails on it.
+''' </summary>
+Friend Module Harness
+
+    Friend ReadOnly Dialogs As New List(Of String)
+
+    ' One UI thread for every test, as the program has one: here Mono's Windows Forms did not
+    ' deliver the card's posted callbacks to the loop of a second thread.
+    Private ReadOnly UiThread As SynchronizationContext = StartUiThread()
+
+    Private Function StartUiThread() As SynchronizationContext
+        Dim context As SynchronizationContext = Nothing
+        Dim ready As New ManualResetEventSlim()
+        Dim ui As New Thread(
+            Sub()
+                context = New WindowsFormsSynchronizationContext()
+                SynchronizationContext.SetSynchronizationContext(context)
+                ready.Set()
+                Application.Run()
+            End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.Start()
+        ready.Wait()
+        Return context
+    End Function
+
+    Friend Sub WithForm(ByVal body As Action(Of frmMain), Optional ByVal expectDialogs As Boolean = False)
+        Dim failure As Exception = Nothing
+        UiThread.Send(
+            Sub()
+                Try
+                    Dialogs.Clear()
+                    Using form As New frmMain(), closer As New Windows.Forms.Timer() With {.Interval = 100}
+                        AddHandler closer.Tick, Sub() CloseDialogs(form)
+                        closer.Start()
+                        form.Show()
+                        Application.DoEvents()
+                        body(form)
+                        form.Close()
+                    End Using
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End Sub, Nothing)
+        If Not expectDialogs Then Assert.Empty(Dialogs)
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Private Sub CloseDialogs(ByVal main As Form)
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If dialog IsNot main Then
+                Dim texts = dialog.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance) _
+                                .Where(Function(f) f.FieldType Is GetType(String)) _
+                                .Select(Function(f) CStr(f.GetValue(dialog)))
+                Dialogs.Add(String.Join(" | ", texts))
+                dialog.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Pumps the message loop until the condition holds or the time runs out.
+    ''' </summary>
+    Friend Function WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 10) As Boolean
+        Dim deadline As Date = Date.Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            If condition() Then Return True
+            Thread.Sleep(20)
+        Loop While Date.Now < deadline
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Points the card stand-in at a fresh sample file holding these voltages.
+    ''' </summary>
+    Friend Sub UseSamples(ByVal voltages As IEnumerable(Of Double))
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(path, voltages.Select(Function(v) v.ToString(Globalization.CultureInfo.InvariantCulture)))
+        Environment.SetEnvironmentVariable("DAQ_SAMPLES", path)
+    End Sub
+
+    Friend Sub Click(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    Friend Function CallPrivate(ByVal form As frmMain, ByVal name As String, ParamArray args() As Object) As Object
+        Return GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, args)
+    End Function
+
+    Friend Function PrivateField(ByVal form As frmMain, ByVal name As String) As Object
+        Return GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+    End Function
+
+End Module
