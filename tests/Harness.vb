@@ -90,8 +90,70 @@ Friend Module Harness
         Environment.SetEnvironmentVariable("DAQ_SAMPLES", path)
     End Sub
 
+    ''' <summary>
+    ''' Raises a control's event as a user's click or key press does, through its On... method.
+    ''' </summary>
+    Friend Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
     Friend Sub Click(ByVal target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+        Raise(target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' What socat and the laser driver stand-in said on standard error, "received: " left off.
+    ''' </summary>
+    Friend ReadOnly Received As New List(Of String)
+
+    ''' <summary>
+    ''' Received, once no line has come for 0.3 s.
+    ''' </summary>
+    Friend Function ReceivedSoFar() As List(Of String)
+        Dim count As Integer = -1
+        While count <> Received.Count
+            count = Received.Count
+            WaitUntil(Function() False, 0.3)
+        End While
+        Return Received
+    End Function
+
+    ''' <summary>
+    ''' Links COM1 in the working folder, where the program opens it, to the given socat address, as
+    ''' the README's start command does, for the length of the body.
+    ''' </summary>
+    Friend Sub WithLink(ByVal otherEnd As String, ByVal body As Action)
+        Dim link As String = IO.Path.GetFullPath("COM1")
+        Received.Clear()
+        Using socat As New Process()
+            socat.StartInfo = New ProcessStartInfo("socat", "pty,link=" & link & ",raw,echo=0 " & otherEnd) With {
+                .UseShellExecute = False, .RedirectStandardError = True}
+            AddHandler socat.ErrorDataReceived,
+                Sub(sender, e)
+                    If e.Data IsNot Nothing Then SyncLock Received : Received.Add(e.Data.Replace("received: ", "")) : End SyncLock
+                End Sub
+            socat.Start()
+            socat.BeginErrorReadLine()
+            Try
+                For wait As Integer = 1 To 50
+                    If IO.File.Exists(link) Then Exit For
+                    Thread.Sleep(100)
+                Next
+                body()
+            Finally
+                socat.Kill()
+                socat.WaitForExit()
+                IO.File.Delete(link)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs the form with a fresh laser driver stand-in on COM1.
+    ''' </summary>
+    Friend Sub WithDriver(ByVal body As Action(Of frmMain))
+        Dim driver As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LaserDriver.exe")
+        WithLink("EXEC:""mono " & driver & """", Sub() WithForm(body))
     End Sub
 
     Friend Function CallPrivate(ByVal form As frmMain, ByVal name As String, ParamArray args() As Object) As Object
