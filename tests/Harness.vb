@@ -7,12 +7,16 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs frmMain as the program does: shown on a thread of its own whose Windows Forms message loop
-''' delivers clicks, timer ticks and the card's callbacks. A message box that the program opens is
-''' closed at once and its text kept in Dialogs; a test that expects none fails on it.
+''' delivers clicks, timer ticks and the card's callbacks. A file dialog is answered with FileToOpen;
+''' another dialog that the program opens is closed at once and its text kept in Dialogs, and a test
+''' that expects none fails on it.
 ''' </summary>
 Friend Module Harness
 
     Friend ReadOnly Dialogs As New List(Of String)
+
+    ' The file that the next file dialog is answered with.
+    Friend FileToOpen As String
 
     ' One UI thread for every test, as the program has one: here Mono's Windows Forms did not
     ' deliver the card's posted callbacks to the loop of a second thread.
@@ -58,7 +62,12 @@ Friend Module Harness
 
     Private Sub CloseDialogs(ByVal main As Form)
         For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If dialog IsNot main Then
+            Dim open = dialog.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open")
+            If open IsNot Nothing AndAlso FileToOpen IsNot Nothing Then
+                dialog.Controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToOpen
+                FileToOpen = Nothing
+                open.PerformClick()
+            ElseIf dialog IsNot main Then
                 Dim texts = dialog.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance) _
                                 .Where(Function(f) f.FieldType Is GetType(String)) _
                                 .Select(Function(f) CStr(f.GetValue(dialog)))
