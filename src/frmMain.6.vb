@@ -253,7 +253,7 @@ Partial Public Class frmMain
             ' 5 gives 300.
             If Me.clsDataLoggerDuration.ElapsedTime() < (dataLoggerDuration * 60) Then
                 ' Disable total laser power channels
-                For i As Integer = 0 To 7
+                For i As Integer = 1 To 8
                     Me.SerialPortWrite("ch" & i, False)
                     Me.SerialPortWrite("off", False)
                 Next
@@ -420,7 +420,7 @@ Partial Public Class frmMain
 
                     ' Disable total laser power sampling
                     If Me.serialPort.IsOpen Then
-                        For i As Integer = 0 To 7
+                        For i As Integer = 1 To 8
                             Me.SerialPortWrite("ch" & i, False)
                             Me.SerialPortWrite("off", False)
                         Next

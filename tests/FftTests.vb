@@ -91,10 +91,9 @@ Public Class FftTests
     ''' freq, magn and thresh, which the method fills in place.
     ''' </summary>
     Private Shared Function Calculate(ByVal form As frmMain, ByVal mode As Integer, ByVal samples As Double()) As Double()()
-        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        GetType(frmMain).GetField("fftMode", flags).SetValue(form, mode)
-        GetType(frmMain).GetField("nSamples", flags).SetValue(form, CLng(samples.Length))
-        GetType(frmMain).GetField("samplingRate", flags).SetValue(form, 8.0)
+        SetPrivateField(form, "fftMode", mode)
+        SetPrivateField(form, "nSamples", CLng(samples.Length))
+        SetPrivateField(form, "samplingRate", 8.0)
         ' Held as ValueType, so that setting its fields changes this record and not a copy.
         Dim record As ValueType = CType(Activator.CreateInstance(GetType(frmMain).GetNestedType("Spectral", BindingFlags.NonPublic)), ValueType)
         Dim results = {New Double(samples.Length - 1) {}, New Double(samples.Length - 1) {}, New Double(samples.Length - 1) {}}

@@ -169,8 +169,8 @@ Friend Module Harness
         Return GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, args)
     End Function
 
-    Friend Function PrivateField(ByVal form As frmMain, ByVal name As String) As Object
-        Return GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
-    End Function
+    Friend Sub SetPrivateField(ByVal form As frmMain, ByVal name As String, ByVal value As Object)
+        GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, value)
+    End Sub
 
 End Module
