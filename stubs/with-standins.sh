@@ -7,7 +7,7 @@
 # when the command ends. The tests start their own driver.
 set -euo pipefail
 if [ -z "${DISPLAY:-}" ]; then
-    exec xvfb-run -a -s "-screen 0 2048x1200x24" "$0" "$@"
+    exec xvfb-run -a -s "-ac -screen 0 2048x1200x24" "$0" "$@"
 fi
 echo "display: $DISPLAY" >&2
 export MONO_IOMAP=all

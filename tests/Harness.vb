@@ -9,7 +9,7 @@ Imports System.Threading
 ''' Runs frmMain as the program does: shown on a thread of its own whose Windows Forms message loop
 ''' delivers clicks, timer ticks and the card's callbacks. A file dialog is answered with FileToOpen;
 ''' another dialog that the program opens is closed at once and its text kept in Dialogs, and a test
-''' that expects none fails on it.
+''' fails on any that it leaves there.
 ''' </summary>
 Friend Module Harness
 
@@ -38,7 +38,7 @@ Friend Module Harness
         Return context
     End Function
 
-    Friend Sub WithForm(ByVal body As Action(Of frmMain), Optional ByVal expectDialogs As Boolean = False)
+    Friend Sub WithForm(ByVal body As Action(Of frmMain))
         Dim failure As Exception = Nothing
         UiThread.Send(
             Sub()
@@ -56,7 +56,7 @@ Friend Module Harness
                     failure = ex
                 End Try
             End Sub, Nothing)
-        If Not expectDialogs Then Assert.Empty(Dialogs)
+        Assert.Empty(Dialogs)
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
