@@ -70,7 +70,8 @@ Public Class SweepTests
                 Sweep(form.btnStartFullFrequencySweep)
                 Assert.Equal(Enumerable.Range(0, 12).Select(Function(i) 40.0 + 10 * i), Xs(form.zg0))
                 Assert.Equal("11, 150.000, 20.000000", Lines(form.lstTimerEvents).Last())
-                Assert.Equal("fr 150.000", ReceivedSoFar()(ReceivedSoFar().Count - 2))
+                Dim sent = ReceivedSoFar()
+                Assert.Equal("fr 150.000", sent(sent.Count - 2))
                 form.numAmplitudeSweepStart.Value = 0
                 form.numAmplitudeDelta.Value = 50
                 Sweep(form.btnStartFullAmplitudeSweep)
@@ -121,7 +122,8 @@ Public Class SweepTests
                 Assert.Equal("send 'fr 40.500'", form.conMenuStrip.Items(0).Text)
                 Click(form.conMenuStrip)
                 form.conMenuStrip.Close()
-                Assert.Equal({"fr 40.500", "st"}, ReceivedSoFar().Skip(ReceivedSoFar().Count - 2))
+                Dim sent = ReceivedSoFar()
+                Assert.Equal({"fr 40.500", "st"}, sent.Skip(sent.Count - 2))
                 Assert.Equal("040.500", form.txtChannel8Frequency.Text)
                 form.numAmplitudeSweepStop.Value = 20
                 Sweep(form.btnStartAmplitudeSweep)

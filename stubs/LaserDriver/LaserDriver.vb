@@ -12,7 +12,6 @@ Module LaserDriver
     Private ReadOnly states() As String = Enumerable.Repeat("off", 8).ToArray()
     Private ReadOnly amplitudes(7) As Integer
     Private ReadOnly frequencies(7) As Double
-    Private ReadOnly phases(7) As Integer
     Private selected As Integer = 0
 
     Sub Main()
@@ -52,8 +51,8 @@ Module LaserDriver
             Case "fr"
                 If Double.TryParse(argument, NumberStyles.Float, CultureInfo.InvariantCulture, frequency) Then frequencies(selected) = frequency
             Case "st"
-                Return String.Format(CultureInfo.InvariantCulture, "Ch {0}: ({1}){5}Am: {2:0000}{5}Freq {3:000.000}{5}Phase {4}{5}",
-                                     selected + 1, states(selected), amplitudes(selected), frequencies(selected), phases(selected), vbCr)
+                Return String.Format(CultureInfo.InvariantCulture, "Ch {0}: ({1}){4}Am: {2:0000}{4}Freq {3:000.000}{4}Phase 0{4}",
+                                     selected + 1, states(selected), amplitudes(selected), frequencies(selected), vbCr)
         End Select
         Return ""
     End Function
