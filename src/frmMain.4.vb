@@ -404,13 +404,12 @@ Partial Public Class frmMain
                 'compute the sweep amplitudes
                 UpdateStatusListBox(0, "  calculating amplitudes")
                 amplitudeSpan = (amplitudeMax - amplitudeMin)
-                ' The count comes from amplitudeMax and amplitudeMin, but the values start at
-                ' numAmplitudeSweepStart. The two ends are therefore set independently of the
-                ' start and stop controls.
+                ' The count and the first value both come from amplitudeMin and amplitudeMax, not
+                ' from the start and stop controls.
                 nSweepAmplitudes = Math.Round((amplitudeSpan / numAmplitudeDelta.Value)) + 1
                 ReDim sweepAmplitudes(nSweepAmplitudes)
                 For j = 0 To nSweepAmplitudes - 1
-                    sweepAmplitudes(j) = CInt((numAmplitudeSweepStart.Value + (j * numAmplitudeDelta.Value)))
+                    sweepAmplitudes(j) = CInt((amplitudeMin + (j * numAmplitudeDelta.Value)))
                 Next j
                 sweepAmplitudeIndex = 0
                 'reset zedgraph
@@ -420,8 +419,8 @@ Partial Public Class frmMain
                 'show gridlines on the xaxis and set the gridsteps to optimal frequencies
                 zg5Pane.XAxis.Scale.MinorStep = (amplitudeSpan / 32)
                 zg5Pane.XAxis.Scale.MajorStep = (amplitudeSpan / 8)
-                zg5Pane.XAxis.Scale.Max = numAmplitudeSweepStop.Value
-                zg5Pane.XAxis.Scale.Min = numAmplitudeSweepStart.Value
+                zg5Pane.XAxis.Scale.Max = amplitudeMax
+                zg5Pane.XAxis.Scale.Min = amplitudeMin
                 zg5.Refresh()
 
                 'set up the amplitude driver

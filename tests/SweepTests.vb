@@ -72,7 +72,9 @@ Public Class SweepTests
                 Assert.Equal("11, 150.000, 20.000000", Lines(form.lstTimerEvents).Last())
                 Dim sent = ReceivedSoFar()
                 Assert.Equal("fr 150.000", sent(sent.Count - 2))
-                form.numAmplitudeSweepStart.Value = 0
+                ' The start and stop controls belong to the other amplitude sweep.
+                form.numAmplitudeSweepStart.Value = 100
+                form.numAmplitudeSweepStop.Value = 500
                 form.numAmplitudeDelta.Value = 50
                 Sweep(form.btnStartFullAmplitudeSweep)
                 Assert.Equal(Enumerable.Range(0, 21).Select(Function(i) 50.0 * i), Xs(form.zg5))
