@@ -81,7 +81,8 @@ Partial Public Class frmMain
                     strStatus = INIAccess.INIRead(strFile, "channel" & ch, "stat", "off")
                     strFrequency = INIAccess.INIRead(strFile, "channel" & ch, "freq", "0")
                     ' A non-numeric wave value makes CInt below throw. The import then stops in
-                    ' the catch, and channels already written keep their new settings.
+                    ' the catch, which closes the port, and channels already written keep their
+                    ' new settings.
                     strWaveform = INIAccess.INIRead(strFile, "channel" & ch, "wave", "0")
 
                     'Then we bring each parameter up in the GUI
@@ -109,6 +110,7 @@ Partial Public Class frmMain
                 blnSettingsUpdated = True
             End If
         Catch ex As Exception
+            serialPort.Close()
             MsgBox(ex.Message & Chr(13) & Chr(10) & ex.StackTrace)
         End Try
     End Sub

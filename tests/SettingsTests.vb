@@ -27,6 +27,8 @@ Public Class SettingsTests
         File.WriteAllLines(settings, {"[config]", "serial number=4321", "", "[channel2]", "freq=100.500", "ampl=0300", "stat=on", "wave=650"})
         Dim bare = Path.GetTempFileName()
         File.WriteAllLines(bare, {"[config]", "serial number=77"})
+        Dim unreadable = Path.GetTempFileName()
+        File.WriteAllLines(unreadable, {"[channel1]", "wave=650nm"})
         WithDriver(
             Sub(form)
                 FileToOpen = settings
@@ -41,6 +43,15 @@ Public Class SettingsTests
                 Assert.Equal({"0000", "off", "0000000"}, {form.txtChannel2Amplitude.Text, form.txtChannel2State.Text, form.txtChannel2Frequency.Text})
                 Assert.Equal(0, form.numChannel2Wavelength.Value)
                 Assert.Equal("77", form.txtSerialNumber.Text)
+                ' A wavelength that is no number stops the import with a message and closes the
+                ' port, so the next import goes through.
+                FileToOpen = unreadable
+                Click(form.btnImportSettingsFromFile)
+                Assert.Single(Dialogs)
+                Dialogs.Clear()
+                FileToOpen = settings
+                Click(form.btnImportSettingsFromFile)
+                Assert.Equal("4321", form.txtSerialNumber.Text)
             End Sub)
     End Sub
 
