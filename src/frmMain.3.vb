@@ -513,6 +513,7 @@ Partial Public Class frmMain
                 Abort("CONT_FFT")
             End If
         Catch ex As Exception
+            btnFFTContinuous.ButtonText = "Continuous"
             MsgBox(ex.Message & vbNewLine & ex.StackTrace)
         End Try
 
@@ -562,6 +563,7 @@ Partial Public Class frmMain
                 Abort("SING_FFT")
             End If
         Catch ex As Exception
+            btnFFTSingleShot.ButtonText = "Single-Shot"
             MsgBox(ex.Message & vbNewLine & ex.StackTrace)
         End Try
 

@@ -179,6 +179,7 @@ Partial Public Class frmMain
                 Abort("RIN")
             End If
         Catch ex As Exception
+            btnRINTest.ButtonText = "RIN Test"
             MsgBox(ex.Message & Chr(13) & Chr(10) & ex.StackTrace)
         End Try
     End Sub
@@ -277,6 +278,7 @@ Partial Public Class frmMain
                 Abort("AMPLITUDE")
             End If
         Catch ex As Exception
+            btnStartAmplitudeSweep.ButtonText = "Start Amplitude Sweep"
             MsgBox(ex.Message & Chr(13) & Chr(10) & ex.StackTrace)
         End Try
     End Sub
@@ -369,6 +371,7 @@ Partial Public Class frmMain
                 Abort("FREQUENCY")
             End If
         Catch ex As Exception
+            btnStartFrequencySweep.ButtonText = "Start Frequency Sweep"
             MsgBox(ex.Message & Chr(13) & Chr(10) & ex.StackTrace)
         End Try
     End Sub
@@ -450,6 +453,7 @@ Partial Public Class frmMain
                 Abort("FULL_AMPLITUDE")
             End If
         Catch ex As Exception
+            btnStartFullAmplitudeSweep.ButtonText = "Start Full Amplitude Sweep"
             MsgBox(ex.Message & Chr(13) & Chr(10) & ex.StackTrace)
         End Try
     End Sub
@@ -533,6 +537,7 @@ Partial Public Class frmMain
                 Abort("FULL_FREQUENCY")
             End If
         Catch ex As Exception
+            btnStartFullFrequencySweep.ButtonText = "Start Full Frequency Sweep"
             MsgBox(ex.Message & Chr(13) & Chr(10) & ex.StackTrace)
         End Try
     End Sub
