@@ -70,9 +70,9 @@ Partial Public Class frmMain
                 Dim strAmplitude As String = String.Empty
                 Dim strStatus As String = String.Empty
                 Dim strFrequency As String = String.Empty
-                Dim strWaveform As String = String.Empty
-                Dim strSerialNumber As String = String.Empty
                 Dim strWavelength As String = String.Empty
+                Dim strSerialNumber As String = String.Empty
+                Dim strPhase As String = String.Empty
 
                 'OK, first cycle through each channel and read out the settings.
                 For ch As Integer = 1 To 8
@@ -83,10 +83,10 @@ Partial Public Class frmMain
                     ' A non-numeric wave value makes CInt below throw. The import then stops in
                     ' the catch, which closes the port, and channels already written keep their
                     ' new settings.
-                    strWaveform = INIAccess.INIRead(strFile, "channel" & ch, "wave", "0")
+                    strWavelength = INIAccess.INIRead(strFile, "channel" & ch, "wave", "0")
 
                     'Then we bring each parameter up in the GUI
-                    UpdateCurrentSettings(strAmplitude, CStr(ch), strStatus, strFrequency, strWavelength, CInt(strWaveform))
+                    UpdateCurrentSettings(strAmplitude, CStr(ch), strStatus, strFrequency, strPhase, CInt(strWavelength))
                     ' The channel must be selected before its am, stat and fr lines, since those
                     ' carry no channel number.
                     SerialPortWrite("ch" & ch, False)
@@ -119,7 +119,7 @@ Partial Public Class frmMain
 
 #Region "rin experiment control"
 
-    Private Sub btnRIN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRINTest.Click
+    Private Sub btnRINTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRINTest.Click
         Try
             ' The caption doubles as the run/abort state, so this literal must match the button's
             ' start caption exactly.
