@@ -515,61 +515,61 @@ Partial Public Class frmMain
     ''' </summary>
     Private Function ConvertLambda2RGB(ByVal intLambda As Integer) As Color
 
-        Dim dblRed As Double
-        Dim dblGreen As Double
         Dim dblBlue As Double
+        Dim dblGreen As Double
+        Dim dblRed As Double
         Dim dblIntensity As Double
 
         Try
 
-            'Convert wavelenghts in color of spectrum
+            'Convert wavelengths in color of spectrum
 
-            dblRed = 0
-            dblGreen = 0
             dblBlue = 0
+            dblGreen = 0
+            dblRed = 0
             dblIntensity = 0
 
             If intLambda >= 380 And intLambda <= 439 Then
 
-                dblRed = 1
+                dblBlue = 1
                 dblGreen = 0
-                dblBlue = (-(intLambda - 440)) / (440 - 380)
+                dblRed = (-(intLambda - 440)) / (440 - 380)
 
             ElseIf intLambda >= 440 And intLambda <= 489 Then
 
-                dblRed = 1
+                dblBlue = 1
                 dblGreen = (intLambda - 440) / (490 - 440)
-                dblBlue = 0
+                dblRed = 0
 
             ElseIf intLambda >= 490 And intLambda <= 509 Then
 
-                dblRed = (-(intLambda - 510)) / (510 - 490)
+                dblBlue = (-(intLambda - 510)) / (510 - 490)
                 dblGreen = 1
-                dblBlue = 0
+                dblRed = 0
 
             ElseIf intLambda >= 510 And intLambda <= 579 Then
 
-                dblRed = 0
+                dblBlue = 0
                 dblGreen = 1
-                dblBlue = (intLambda - 510) / (580 - 510)
+                dblRed = (intLambda - 510) / (580 - 510)
 
             ElseIf intLambda >= 580 And intLambda <= 644 Then
 
-                dblRed = 0
+                dblBlue = 0
                 dblGreen = (-(intLambda - 645)) / (645 - 580)
-                dblBlue = 1
+                dblRed = 1
 
             ElseIf intLambda >= 645 And intLambda <= 780 Then
 
-                dblRed = 0
+                dblBlue = 0
                 dblGreen = 0
-                dblBlue = 1
+                dblRed = 1
 
             Else
 
-                dblRed = 0
-                dblGreen = 0
                 dblBlue = 0
+                dblGreen = 0
+                dblRed = 0
 
             End If
 
@@ -595,13 +595,13 @@ Partial Public Class frmMain
 
             End If
 
-            dblRed = AdjustColor(dblRed, dblIntensity)
-            dblGreen = AdjustColor(dblGreen, dblIntensity)
             dblBlue = AdjustColor(dblBlue, dblIntensity)
+            dblGreen = AdjustColor(dblGreen, dblIntensity)
+            dblRed = AdjustColor(dblRed, dblIntensity)
 
             ' Set color
 
-            Return Color.FromArgb(dblBlue, dblGreen, dblRed)
+            Return Color.FromArgb(dblRed, dblGreen, dblBlue)
 
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace)
