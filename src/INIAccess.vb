@@ -14,15 +14,15 @@ Module INIAccess
 
         Dim vRtn As String ' ### Return value
 
-        ' ### Zero Length String
-        Dim ZLS As String = Space$(1024)
+        ' ### Buffer for the value read
+        Dim strBuffer As String = Space$(1024)
 
         Dim charCount As Integer = _
-                GetPrivateProfileString(SectionName, KeyName, DefaultValue, ZLS, ZLS.Length, INIPath)
+                GetPrivateProfileString(SectionName, KeyName, DefaultValue, strBuffer, strBuffer.Length, INIPath)
         ' charCount excludes the terminating null. The buffer is 1024 characters, so longer values
         ' come back truncated.
         If charCount > 0 Then
-            vRtn = ZLS.Substring(0, charCount)
+            vRtn = strBuffer.Substring(0, charCount)
         Else
             ' This is reached only when nothing was copied, for example a missing key with an
             ' empty default.

@@ -16,7 +16,7 @@ Partial Public Class frmMain
     Private Sub lstTimerEvents_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstTimerEvents.MouseDown
         Dim nIndex As Integer
         ' Two slots, one for each comma position; -1 marks a comma that was not found.
-        Dim nDelimieters() As Integer = {-1, -1}
+        Dim nDelimiters() As Integer = {-1, -1}
         Dim strCommand As String
         Dim strString As String
 
@@ -48,12 +48,12 @@ Partial Public Class frmMain
                     For i As Integer = 0 To strString.Length - 1
                         If strString.Substring(i, 1) = "," Then
                             nIndex = nIndex + 1
-                            nDelimieters(nIndex) = i
+                            nDelimiters(nIndex) = i
                         End If
                     Next
 
                     ' Copy out command with looping
-                    strCommand = strString.Substring(nDelimieters(0) + 2, nDelimieters(1) - nDelimieters(0) - 2)
+                    strCommand = strString.Substring(nDelimiters(0) + 2, nDelimiters(1) - nDelimiters(0) - 2)
 
                     ' Amplitude modes prefix "am" and frequency modes "fr"; DATA_LOGGER and the
                     ' FFT modes show no menu. contextCommand keeps the text shown in the menu
@@ -361,7 +361,7 @@ Partial Public Class frmMain
         Try
             ' Only Enter (carriage return) sends. Setting Handled stops the key from reaching the
             ' text box.
-            If e.KeyChar = CChar(ChrW(13)) Then
+            If e.KeyChar = ChrW(13) Then
                 strCommand = Me.txtCommand.Text
                 If strCommand.Length > 0 Then
                     ' A numeric value of 3 gives "COM3". The port is opened and closed around each

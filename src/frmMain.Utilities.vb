@@ -48,7 +48,7 @@ Partial Public Class frmMain
             UpdateStatusListBox(0, "  sending string '" & command & "'")
 
             ' ### Send command to serial port.
-            SerialPort.Write(command & vbCr)
+            serialPort.Write(command & vbCr)
 
             ' ### Update the serial in box with the response.
             If isReadCommand = True Then
@@ -212,13 +212,10 @@ Partial Public Class frmMain
                 ' SelectedItem is Nothing and the error goes to the message box.
                 Case Is = 1
                     Dim strLast As String = lstTimerEvents.SelectedItem.ToString
-                    Dim intLenght As Integer = lstTimerEvents.SelectedItem.ToString.Length
-                    Dim int As Integer
-                    int = 100
                     ' Dots pad the line to 100 characters before the text, so appended results
                     ' line up. For example, a 20-character line gets 80 dots and then the text. A
                     ' line already 100 characters or longer gets no dots.
-                    lstTimerEvents.Items.Item(lstTimerEvents.Items.Count - 1) = strLast.PadRight(int, ".") & strText
+                    lstTimerEvents.Items.Item(lstTimerEvents.Items.Count - 1) = strLast.PadRight(100, ".") & strText
 
             End Select
 
@@ -346,10 +343,7 @@ Partial Public Class frmMain
                 ' With nothing selected, the error goes to the message box.
                 Case Is = 1
                     Dim strLast As String = lstStatus.SelectedItem.ToString
-                    Dim intLenght As Integer = lstStatus.SelectedItem.ToString.Length
-                    Dim int As Integer
-                    int = 100
-                    lstStatus.Items.Item(lstStatus.Items.Count - 1) = strLast.PadRight(int, ".") & strText
+                    lstStatus.Items.Item(lstStatus.Items.Count - 1) = strLast.PadRight(100, ".") & strText
 
             End Select
 
