@@ -53,7 +53,7 @@ Partial Public Class frmMain
                 ' activeLineCount elements.
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel1Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel1Wavelength.Value
                 ' Curves are added in channel order, so the curve list position equals the packed
                 ' position. The legend shows the wavelength, and the color matches the channel's
                 ' picture box.
@@ -65,7 +65,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel2Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel2Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel2Wavelength.Value), _
                 zg3RollingPointPairList(1), picChannel2Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
@@ -74,7 +74,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel3Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel3Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel3Wavelength.Value), _
                 zg3RollingPointPairList(2), picChannel3Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
@@ -83,7 +83,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel4Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel4Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel4Wavelength.Value), _
                 zg3RollingPointPairList(3), picChannel4Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
@@ -92,7 +92,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel5Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel5Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel5Wavelength.Value), _
                 zg3RollingPointPairList(4), picChannel5Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
@@ -101,7 +101,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel6Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel6Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel6Wavelength.Value), _
                 zg3RollingPointPairList(5), picChannel6Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
@@ -110,7 +110,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel7Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel7Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel7Wavelength.Value), _
                 zg3RollingPointPairList(6), picChannel7Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
@@ -119,7 +119,7 @@ Partial Public Class frmMain
                 activeLineCount += 1
                 ReDim Preserve activeLineIndices(activeLineCount - 1)
                 activeLineIndices(activeLineCount - 1) = i
-                wavelengths(activeLineCount - 1) = CStr(numChannel8Wavelength.Value)
+                wavelengths(activeLineCount - 1) = numChannel8Wavelength.Value
                 zg3LineItem = zg3Pane.AddCurve(CStr(numChannel8Wavelength.Value), _
                 zg3RollingPointPairList(7), picChannel8Wavelength.BackColor, ZedGraph.SymbolType.None)
               End If
